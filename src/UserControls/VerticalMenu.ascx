@@ -1,0 +1,4 @@
+<%@ Control Inherits="VerticalMenu" %>
+<ul>
+    <li><a runat="server" href="~/MoneyNet.aspx">Money Net Transfer</a></li>
+</ul>
