@@ -137,28 +137,21 @@ Namespace ASP
             Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
             Me.uxMain = ctrl
             ctrl.ID = "uxMain"
-            Dim manageReceipient, manageReceipientBank, confirmBeneficiary, makePayment, transferHistory, deleteBeneficiary As RadioButton
             Dim parser As IParserAccessor = ctrl
             ' Controls render in the order they are added. Each radio button sits alone in its own
             ' row and col-lg-3 column, between these literal fragments.
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    <fieldset>" & vbCrLf & "                        <legend>Money Net Transfer</legend>" & vbCrLf & "                    </fieldset>" & vbCrLf & "                    <div class=""row"">" & vbCrLf & "                        <div class=""col-lg-3"">" & vbCrLf & "                            "))
-            manageReceipient = Me.__BuildControluxManageReceipient()
-            parser.AddParsedSubObject(manageReceipient)
+            parser.AddParsedSubObject(Me.__BuildControluxManageReceipient())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        </div>" & vbCrLf & "                    </div>" & vbCrLf & "                    <div class=""row"">" & vbCrLf & "                        <div class=""col-lg-3"">" & vbCrLf & "                            "))
-            manageReceipientBank = Me.__BuildControluxManageReceipientBank()
-            parser.AddParsedSubObject(manageReceipientBank)
+            parser.AddParsedSubObject(Me.__BuildControluxManageReceipientBank())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            " & vbCrLf & "                        </div>" & vbCrLf & "                    </div>" & vbCrLf & "                    <div class=""row"">" & vbCrLf & "                        <div class=""col-lg-3"">" & vbCrLf & "                            "))
-            confirmBeneficiary = Me.__BuildControluxConfirmBeneficiary()
-            parser.AddParsedSubObject(confirmBeneficiary)
+            parser.AddParsedSubObject(Me.__BuildControluxConfirmBeneficiary())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            " & vbCrLf & "                        </div>" & vbCrLf & "                    </div>" & vbCrLf & "                    <div class=""row"">" & vbCrLf & "                        <div class=""col-lg-3"">" & vbCrLf & "                            "))
-            makePayment = Me.__BuildControluxMakePayment()
-            parser.AddParsedSubObject(makePayment)
+            parser.AddParsedSubObject(Me.__BuildControluxMakePayment())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        </div>" & vbCrLf & "                    </div>" & vbCrLf & vbCrLf & "                    <div class=""row"">" & vbCrLf & "                        <div class=""col-lg-3"">" & vbCrLf & "                            "))
-            transferHistory = Me.__BuildControluxTransferHistory()
-            parser.AddParsedSubObject(transferHistory)
+            parser.AddParsedSubObject(Me.__BuildControluxTransferHistory())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        </div>" & vbCrLf & "                    </div>" & vbCrLf & "                    <div class=""row"">" & vbCrLf & "                        <div class=""col-lg-3"">" & vbCrLf & "                            "))
-            deleteBeneficiary = Me.__BuildControluxDeleteBeneficiary()
-            parser.AddParsedSubObject(deleteBeneficiary)
+            parser.AddParsedSubObject(Me.__BuildControluxDeleteBeneficiary())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            " & vbCrLf & "                        </div>" & vbCrLf & "                    </div>" & vbCrLf & "                "))
             Return ctrl
         End Function
@@ -168,11 +161,9 @@ Namespace ASP
             Dim ctrl As View = New View()
             Me.uxMoneyNetView = ctrl
             ctrl.ID = "uxMoneyNetView"
-            Dim mainDiv As HtmlGenericControl
             Dim parser As IParserAccessor = ctrl
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            <div class=""account-main"">" & vbCrLf & "                "))
-            mainDiv = Me.__BuildControluxMain()
-            parser.AddParsedSubObject(mainDiv)
+            parser.AddParsedSubObject(Me.__BuildControluxMain())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </div>" & vbCrLf & "            "))
             Return ctrl
         End Function
@@ -185,22 +176,18 @@ Namespace ASP
             Me.uxHelpDeskMV = ctrl
             ctrl.TemplateControl = Me
             ctrl.ID = "uxHelpDeskMV"
-            Dim moneyNetView As View
             Dim parser As IParserAccessor = ctrl
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        "))
-            moneyNetView = Me.__BuildControluxMoneyNetView()
-            parser.AddParsedSubObject(moneyNetView)
+            parser.AddParsedSubObject(Me.__BuildControluxMoneyNetView())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            "))
             Return ctrl
         End Function
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControlContent1(ByVal __ctrl As Control)
-            Dim helpDeskView As MultiView
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
-            helpDeskView = Me.__BuildControluxHelpDeskMV()
-            parser.AddParsedSubObject(helpDeskView)
+            parser.AddParsedSubObject(Me.__BuildControluxHelpDeskMV())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf))
         End Sub
 
